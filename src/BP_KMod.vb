@@ -1,0 +1,117 @@
+Module BP_KMod
+
+    Public Bkas, DL14Styl, PieceCount, Language, KodPrzes, KoniecG, StepOne As Integer, SearchIndex As Integer, Ugie As Integer
+    Public BendIndex, LengthIndex, OkNumber, SelectedToolNumber, SelectedHeightNumber As Integer
+    Public SheetWidth, SelectedValue, StartLength As Single
+    Public qcharPS, qcharNP, ContactTension, ContactPressure As Single
+    Public UtilizationUU, UtilizationWW, UtilizationWS, UtilizationUS As Single
+    Public Nagl4, Nagl6 As String
+    Public Ident As Object
+    Public Beta_b, Beta_bp, Beta_bs, Reduk, Redukmm As Single
+    Public Reduk0 As Integer
+    ''' <summary>
+    ''' The arrays below take their bounds from these counts once, at module start; 14 gives 15
+    ''' elements, 0 to 14.
+    ''' </summary>
+    Public Ile_blach As Integer = 14
+    Public LengthCount As Integer = 25
+    Public ThicknessCount As Integer = 8
+    Public Name As String = ""
+    Public StalW(4) As Integer
+    Public StalBla(Ile_blach) As Integer
+    Public BendSlots(3) As Integer
+    Public LengthTable(LengthCount) As Integer
+    Public ZnalW(Ile_blach) As Integer
+    Public ParseSucceeded As Boolean = True
+    Public Kontynuacja As Boolean = True
+    Public UtilizationW(Ile_blach), UtilizationU(Ile_blach), UtilizationSW(Ile_blach), UtilizationSU(Ile_blach) As Single
+    Public OkThicknesses(Ile_blach) As Single
+    Public Thicknesses(ThicknessCount) As Single
+    Public OkNames(Ile_blach) As String
+    Public MessageTexts(25) As String
+    Public GridValues5(Ile_blach), GridValues6(Ile_blach), GridValues(Ile_blach) As Single
+
+    Function ParseSingle(ByVal Txt As String) As Single
+        'przekszacenie napisu na liczbe
+        On Error GoTo BladL
+        Dim i, dl As Integer
+        Dim TxN, TxF As String
+        ' Formatting 1.2 with the current culture gives "1.2" or "1,2", so the second character
+        ' shows which decimal separator CSng will accept.
+        TxF = "#.#"
+        TxN = Format(1.2, TxF)
+        Dim OP1 As Integer
+        If Mid(TxN, 2, 1) = "." Then OP1 = 0 Else OP1 = 1
+        ' Empty text gives 0 with ParseSucceeded False, so callers must check the flag to tell it
+        ' apart from a typed zero.
+        If Txt = "" Or TxN = " " Then
+            ParseSingle = 0
+            ParseSucceeded = False
+        Else
+            dl = Len(Txt)
+            ' Swaps the other separator for the culture's one, so "2,5" and "2.5" both read as 2.5
+            ' on either setting.
+            For i = 1 To dl
+                Select Case OP1
+                    Case 0
+                        If Mid(Txt, i, 1) = "," Then
+                            Mid(Txt, i, 1) = "."
+                        End If
+                    Case Else
+                        If Mid(Txt, i, 1) = "." Then
+                            Mid(Txt, i, 1) = ","
+                        End If
+                End Select
+            Next
+            ParseSingle = CSng(Txt)
+            ParseSucceeded = True
+        End If
+        Exit Function
+BladL:
+        Select Case Err.Number
+            ' Error 13 comes from CSng on non-numeric text; it returns 0 and marks the parse as
+            ' failed.
+            Case 13
+                ParseSingle = 0
+                ParseSucceeded = False
+            Case Else
+                MsgBox(TxF & " " & Format(Err, ""), MsgBoxStyle.Exclamation, "TORTATO")
+        End Select
+        ParseSucceeded = False
+    End Function
+
+    Function FormatNumber(ByVal liczba As Single, ByVal a As String) As String
+        'Format dziesietny
+        Dim napis As String
+        napis = Format(liczba, a)
+        ' Under a comma culture Format(2.5, "##0.00") gives "2,50", which becomes "2.50".
+        FormatNumber = Replace(napis, ",", ".")
+    End Function
+
+
+    Public Sub SaveConfig()
+        ' Output mode replaces any existing file; file number 1 must not be open elsewhere.
+        FileOpen(1, Application.StartupPath & "\BPK.cfg", OpenMode.Output)
+        Print(1, CStr(Language) & "   Jezyk" & Chr(13) & Chr(10))
+        Print(1, CStr(KodPrzes) & "   KodPrzes" & Chr(13) & Chr(10))
+        Print(1, CStr(StartLength) & "   Rozp_L" & Chr(13) & Chr(10))
+        Print(1, CStr(SheetWidth) & "   szer_b" & Chr(13) & Chr(10))
+        Print(1, CStr(Ugie) & "   Ugiecie" & Chr(13) & Chr(10))
+        Print(1, Nagl4 & Chr(13) & Chr(10))
+        Print(1, Nagl6 & Chr(13) & Chr(10))
+        ' Only StalW(1) to StalW(4) are saved; index 0 is not.
+        Print(1, CStr(StalW(1)) & "  S250" & Chr(13) & Chr(10))
+        Print(1, CStr(StalW(2)) & "  S280" & Chr(13) & Chr(10))
+        Print(1, CStr(StalW(3)) & "  S320" & Chr(13) & Chr(10))
+        Print(1, CStr(StalW(4)) & "  S350" & Chr(13) & Chr(10))
+        Print(1, CStr(Bkas) & "   Bkas" & Chr(13) & Chr(10))
+        Print(1, CStr(SelectedHeightNumber) & "  Wybr_Hnr" & Chr(13) & Chr(10))
+        'zapisuje wartości współczynników
+        Print(1, FormatNumber(qcharPS, "##0.00") & "    " & FormatNumber(ContactTension, "##0.00") & "    ssanie" & Chr(13) & Chr(10))
+        Print(1, FormatNumber(qcharNP, "##0.00") & "    " & FormatNumber(ContactPressure, "##0.00") & "    parcie" & Chr(13) & Chr(10))
+        Print(1, CStr(StepOne) & "   s1" & Chr(13) & Chr(10))
+        Print(1, CStr(Reduk0) & "        redukcja" & Chr(13) & Chr(10))
+        Print(1, FormatNumber(Redukmm, "##0.0") & "        mm" & Chr(13) & Chr(10))
+        FileClose(1)
+    End Sub
+End Module
