@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.KP.BP_KDane
+            Me.MainForm = Global.IXRIRA.BP_KDane
         End Sub
     End Class
 End Namespace
