@@ -39,7 +39,7 @@ Public Class ResultsForm
             End If
 
             ReportWriter.WriteLine("14,178.,0.,0,1")    '   ozdoba
-            ReportWriter.WriteLine(1, "14,178.,0.,1,1")
+            ReportWriter.WriteLine("14,178.,0.,1,1")
             ReportWriter.WriteLine("14,178.,$0.,0,1")
             ReportWriter.WriteLine("14,178.,$-0.1,0")
             ReportWriter.WriteLine("14, 0.,0.,0")
@@ -613,7 +613,7 @@ Public Class ResultsForm
 
     Private Sub tbrStyki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrStyki.Click
 
-        Dim a As Integer, b As Integer, Typ As String
+        Dim a As Integer, b As Integer, Typ As String, Nazwa As String
 
         Typ = ""
 
@@ -621,11 +621,12 @@ Public Class ResultsForm
         ' Mid rejects a start below 1. For example, "ABC 12345" gives "12345".
         Typ = Mid(Nazwa_profilu, Len(Nazwa_profilu) - 4, Len(Nazwa_profilu))
 
-        ' Cuts the name at its first space, e.g. "ABC 12345" becomes "ABC". A space in the last
-        ' position is not checked.
-        For b = 1 To Len(Nazwa_profilu) - 1
-            If Mid(Nazwa_profilu, b, 1) = " " Then
-                Nazwa_profilu = Mid(Nazwa_profilu, 1, b - 1)
+        ' Cuts a copy of the name at its first space, e.g. "ABC 12345" gives "ABC", so
+        ' Nazwa_profilu stays whole for the next click. A space in the last position is not checked.
+        Nazwa = Nazwa_profilu
+        For b = 1 To Len(Nazwa) - 1
+            If Mid(Nazwa, b, 1) = " " Then
+                Nazwa = Mid(Nazwa, 1, b - 1)
                 Exit For
             End If
         Next

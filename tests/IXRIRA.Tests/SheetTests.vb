@@ -28,6 +28,7 @@ Public Class SheetTests
             Assert.True(f.IsDisposed)
         End Using
         AssertShows(Podglad, "$a2.emf")
+        Assert.StartsWith("14,178.,0.,0,1" & Environment.NewLine & "14,178.,0.,1,1" & Environment.NewLine, Sheet)
         Assert.Contains("L = 6.500 m", Sheet)
         Assert.Contains("LT120600P S320  t = 1.25 mm", Sheet)
         Assert.Contains("0.70 kN/m", Sheet)
