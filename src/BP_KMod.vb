@@ -75,7 +75,7 @@ BladL:
                 ParseSingle = 0
                 ParseSucceeded = False
             Case Else
-                MsgBox(TxF & " " & Format(Err, ""), MsgBoxStyle.Exclamation, "TORTATO")
+                MsgBox(CStr(Err.Number) & " " & Err.Description, MsgBoxStyle.Exclamation, "TORTATO")
         End Select
         ParseSucceeded = False
     End Function
