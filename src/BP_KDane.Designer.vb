@@ -46,8 +46,8 @@ Partial Class BP_KDane
         Me.txtQcharNP = New System.Windows.Forms.TextBox()
         Me.txtQcharPS = New System.Windows.Forms.TextBox()
         Me.lblDesign = New System.Windows.Forms.Label()
-        Me.txtPressure = New System.Windows.Forms.TextBox()
-        Me.txtTension = New System.Windows.Forms.TextBox()
+        Me.txtDesignPressure = New System.Windows.Forms.TextBox()
+        Me.txtDesignSuction = New System.Windows.Forms.TextBox()
         Me.lblS1 = New System.Windows.Forms.Label()
         Me.txtS1 = New System.Windows.Forms.TextBox()
         Me.chkReduk = New System.Windows.Forms.CheckBox()
@@ -235,19 +235,19 @@ Partial Class BP_KDane
         Me.lblDesign.Name = "lblDesign"
         Me.lblDesign.TabIndex = 23
         '
-        'txtPressure
+        'txtDesignPressure
         '
-        Me.txtPressure.Location = New System.Drawing.Point(610, 72)
-        Me.txtPressure.Name = "txtPressure"
-        Me.txtPressure.Size = New System.Drawing.Size(60, 20)
-        Me.txtPressure.TabIndex = 24
+        Me.txtDesignPressure.Location = New System.Drawing.Point(610, 72)
+        Me.txtDesignPressure.Name = "txtDesignPressure"
+        Me.txtDesignPressure.Size = New System.Drawing.Size(60, 20)
+        Me.txtDesignPressure.TabIndex = 24
         '
-        'txtTension
+        'txtDesignSuction
         '
-        Me.txtTension.Location = New System.Drawing.Point(680, 72)
-        Me.txtTension.Name = "txtTension"
-        Me.txtTension.Size = New System.Drawing.Size(60, 20)
-        Me.txtTension.TabIndex = 25
+        Me.txtDesignSuction.Location = New System.Drawing.Point(680, 72)
+        Me.txtDesignSuction.Name = "txtDesignSuction"
+        Me.txtDesignSuction.Size = New System.Drawing.Size(60, 20)
+        Me.txtDesignSuction.TabIndex = 25
         '
         'lblS1
         '
@@ -332,8 +332,8 @@ Partial Class BP_KDane
         Me.Controls.Add(Me.chkReduk)
         Me.Controls.Add(Me.txtS1)
         Me.Controls.Add(Me.lblS1)
-        Me.Controls.Add(Me.txtTension)
-        Me.Controls.Add(Me.txtPressure)
+        Me.Controls.Add(Me.txtDesignSuction)
+        Me.Controls.Add(Me.txtDesignPressure)
         Me.Controls.Add(Me.lblDesign)
         Me.Controls.Add(Me.txtQcharPS)
         Me.Controls.Add(Me.txtQcharNP)
@@ -390,8 +390,8 @@ Partial Class BP_KDane
     Friend WithEvents txtQcharNP As System.Windows.Forms.TextBox
     Friend WithEvents txtQcharPS As System.Windows.Forms.TextBox
     Friend WithEvents lblDesign As System.Windows.Forms.Label
-    Friend WithEvents txtPressure As System.Windows.Forms.TextBox
-    Friend WithEvents txtTension As System.Windows.Forms.TextBox
+    Friend WithEvents txtDesignPressure As System.Windows.Forms.TextBox
+    Friend WithEvents txtDesignSuction As System.Windows.Forms.TextBox
     Friend WithEvents lblS1 As System.Windows.Forms.Label
     Friend WithEvents txtS1 As System.Windows.Forms.TextBox
     Friend WithEvents chkReduk As System.Windows.Forms.CheckBox

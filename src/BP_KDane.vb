@@ -43,17 +43,17 @@ Public Class BP_KDane
         Do While Not EOF(1) And IleKaset < Ile_blach
             Pola = Split(LineInput(1), ",")
             IleKaset = IleKaset + 1
-            OkNames(IleKaset) = Trim(Pola(0))
+            TrayNames(IleKaset) = Trim(Pola(0))
             Wysokosc(IleKaset) = ParseSingle(Pola(1))
-            OkThicknesses(IleKaset) = ParseSingle(Pola(2))
+            TrayThicknesses(IleKaset) = ParseSingle(Pola(2))
             StalBla(IleKaset) = ParseSingle(Pola(3))
-            GridValues(IleKaset) = ParseSingle(Pola(4))
+            TrayWeights(IleKaset) = ParseSingle(Pola(4))
             Mp(IleKaset) = ParseSingle(Pola(5))
             Ms(IleKaset) = ParseSingle(Pola(6))
             Inercja(IleKaset) = ParseSingle(Pola(7))
             If Not Wysokosci.Contains(Wysokosc(IleKaset)) Then Wysokosci.Add(Wysokosc(IleKaset))
-            If Array.IndexOf(Thicknesses, OkThicknesses(IleKaset), 0, IleGrubosci) < 0 Then
-                Thicknesses(IleGrubosci) = OkThicknesses(IleKaset)
+            If Array.IndexOf(Thicknesses, TrayThicknesses(IleKaset), 0, IleGrubosci) < 0 Then
+                Thicknesses(IleGrubosci) = TrayThicknesses(IleKaset)
                 IleGrubosci = IleGrubosci + 1
             End If
         Loop
@@ -70,8 +70,8 @@ Public Class BP_KDane
         Dim Pola() As String
         Language = 0
         KodPrzes = 0
-        StartLength = 6000
-        SheetWidth = 100
+        SpanLength = 6000
+        SupportWidth = 100
         Ugie = 0
         Nagl4 = ""
         Nagl6 = ""
@@ -82,21 +82,21 @@ Public Class BP_KDane
         Bkas = 600
         SelectedHeightNumber = Wysokosci.Count - 1
         qcharPS = 0.6
-        ContactTension = 0.9
+        DesignSuction = 0.9
         qcharNP = 0.7
-        ContactPressure = 1.05
-        StepOne = 300
+        DesignPressure = 1.05
+        ConnectorSpacing = 300
         Reduk0 = 0
         Redukmm = 0
-        SearchIndex = 1
-        SelectedToolNumber = 0
+        SearchMode = 1
+        SelectedThicknessNumber = 0
         If Not IO.File.Exists(Application.StartupPath & "\BPK.cfg") Then Exit Sub
 
         FileOpen(1, Application.StartupPath & "\BPK.cfg", OpenMode.Input)
         Language = Liczba(LineInput(1))
         KodPrzes = Liczba(LineInput(1))
-        StartLength = Liczba(LineInput(1))
-        SheetWidth = Liczba(LineInput(1))
+        SpanLength = Liczba(LineInput(1))
+        SupportWidth = Liczba(LineInput(1))
         Ugie = Liczba(LineInput(1))
         Nagl4 = LineInput(1)
         Nagl6 = LineInput(1)
@@ -107,11 +107,11 @@ Public Class BP_KDane
         SelectedHeightNumber = Liczba(LineInput(1))
         Pola = Podziel(LineInput(1))
         qcharPS = ParseSingle(Pola(0))
-        ContactTension = ParseSingle(Pola(1))
+        DesignSuction = ParseSingle(Pola(1))
         Pola = Podziel(LineInput(1))
         qcharNP = ParseSingle(Pola(0))
-        ContactPressure = ParseSingle(Pola(1))
-        StepOne = Liczba(LineInput(1))
+        DesignPressure = ParseSingle(Pola(1))
+        ConnectorSpacing = Liczba(LineInput(1))
         Reduk0 = Liczba(LineInput(1))
         Redukmm = Liczba(LineInput(1))
         FileClose(1)
@@ -133,8 +133,8 @@ Public Class BP_KDane
     ' Module variables to controls.
     Sub PokazDane()
         cboScheme.SelectedIndex = KodPrzes
-        txtL.Text = CStr(StartLength)
-        txtB.Text = CStr(SheetWidth)
+        txtL.Text = CStr(SpanLength)
+        txtB.Text = CStr(SupportWidth)
         cboUgie.SelectedIndex = Ugie
         txtBkas.Text = CStr(Bkas)
         cboHeight.SelectedIndex = SelectedHeightNumber
@@ -143,21 +143,21 @@ Public Class BP_KDane
         Next
         txtQcharNP.Text = BP_KMod.FormatNumber(qcharNP, "##0.00")
         txtQcharPS.Text = BP_KMod.FormatNumber(qcharPS, "##0.00")
-        txtPressure.Text = BP_KMod.FormatNumber(ContactPressure, "##0.00")
-        txtTension.Text = BP_KMod.FormatNumber(ContactTension, "##0.00")
-        txtS1.Text = CStr(StepOne)
+        txtDesignPressure.Text = BP_KMod.FormatNumber(DesignPressure, "##0.00")
+        txtDesignSuction.Text = BP_KMod.FormatNumber(DesignSuction, "##0.00")
+        txtS1.Text = CStr(ConnectorSpacing)
         chkReduk.Checked = Reduk0 = 1
         txtRedukmm.Text = BP_KMod.FormatNumber(Redukmm, "##0.0")
-        cboMode.SelectedIndex = SearchIndex - 1
-        cboThickness.SelectedIndex = SelectedToolNumber
+        cboMode.SelectedIndex = SearchMode - 1
+        cboThickness.SelectedIndex = SelectedThicknessNumber
     End Sub
 
     ' Controls to module variables.
     Sub PobierzDane()
         KodPrzes = cboScheme.SelectedIndex
-        StartLength = ParseSingle(txtL.Text)
+        SpanLength = ParseSingle(txtL.Text)
         OkL = ParseSucceeded
-        SheetWidth = ParseSingle(txtB.Text)
+        SupportWidth = ParseSingle(txtB.Text)
         OkB = ParseSucceeded
         Ugie = cboUgie.SelectedIndex
         Bkas = ParseSingle(txtBkas.Text)
@@ -167,17 +167,17 @@ Public Class BP_KDane
         Next
         qcharPS = ParseSingle(txtQcharPS.Text)
         OkSsanie = ParseSucceeded
-        ContactTension = ParseSingle(txtTension.Text)
+        DesignSuction = ParseSingle(txtDesignSuction.Text)
         OkSsanie = OkSsanie And ParseSucceeded
         qcharNP = ParseSingle(txtQcharNP.Text)
         OkParcie = ParseSucceeded
-        ContactPressure = ParseSingle(txtPressure.Text)
+        DesignPressure = ParseSingle(txtDesignPressure.Text)
         OkParcie = OkParcie And ParseSucceeded
-        StepOne = ParseSingle(txtS1.Text)
+        ConnectorSpacing = ParseSingle(txtS1.Text)
         Reduk0 = If(chkReduk.Checked, 1, 0)
         Redukmm = ParseSingle(txtRedukmm.Text)
-        SearchIndex = cboMode.SelectedIndex + 1
-        SelectedToolNumber = cboThickness.SelectedIndex
+        SearchMode = cboMode.SelectedIndex + 1
+        SelectedThicknessNumber = cboThickness.SelectedIndex
     End Sub
 
     Private Sub cboLanguage_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLanguage.SelectedIndexChanged
@@ -325,15 +325,15 @@ Public Class BP_KDane
     ''' gives True only when the user chose Continue.
     ''' </summary>
     Function Sprawdz() As Boolean
-        If Not OkL Or StartLength <= 0 Then Return Komunikat(3)
-        If KodPrzes > 0 And (Not OkB Or SheetWidth <= 0) Then Return Komunikat(4)
-        If Not OkSsanie Or qcharPS <= 0 Or ContactTension <= 0 Then Return Komunikat(5)
-        If Not OkParcie Or qcharNP <= 0 Or ContactPressure <= 0 Then Return Komunikat(6)
-        If ContactPressure < qcharNP Or ContactTension < qcharPS Then Return Komunikat(7)
-        If StepOne > 1000 Then Return Komunikat(9)
+        If Not OkL Or SpanLength <= 0 Then Return Komunikat(3)
+        If KodPrzes > 0 And (Not OkB Or SupportWidth <= 0) Then Return Komunikat(4)
+        If Not OkSsanie Or qcharPS <= 0 Or DesignSuction <= 0 Then Return Komunikat(5)
+        If Not OkParcie Or qcharNP <= 0 Or DesignPressure <= 0 Then Return Komunikat(6)
+        If DesignPressure < qcharNP Or DesignSuction < qcharPS Then Return Komunikat(7)
+        If ConnectorSpacing > 1000 Then Return Komunikat(9)
         If StalW(1) + StalW(2) + StalW(3) + StalW(4) = 0 Then Return Komunikat(10)
-        If StartLength < 3000 AndAlso Not Komunikat(2) Then Return False
-        If KodPrzes > 0 AndAlso SheetWidth > 300 AndAlso Not Komunikat(8) Then Return False
+        If SpanLength < 3000 AndAlso Not Komunikat(2) Then Return False
+        If KodPrzes > 0 AndAlso SupportWidth > 300 AndAlso Not Komunikat(8) Then Return False
         ResultsForm.Sprawdz_dlug()
         If Not Kontynuacja AndAlso Not Komunikat(1) Then Return False
         Return True
@@ -368,13 +368,13 @@ Public Class BP_KDane
         Dim Lc, bc, Lim, H, Ugiecie As Single
         Dim k() As Single = {5 / 384, 1 / 185, 1 / 145}
         Dim Nr As Integer
-        Lc = Math.Max(StartLength, 3000)
-        bc = Math.Min(SheetWidth, 300)
+        Lc = Math.Max(SpanLength, 3000)
+        bc = Math.Min(SupportWidth, 300)
         Lim = If(Ugie = 0, 150, 200)
-        If StepOne <= 300 Then Beta_b = 1 Else Beta_b = 1.15 - StepOne / 2000
+        If ConnectorSpacing <= 300 Then Beta_b = 1 Else Beta_b = 1.15 - ConnectorSpacing / 2000
         H = Wysokosci(SelectedHeightNumber)
         If Reduk0 = 1 Then Reduk = (H - Redukmm) / H Else Reduk = 1
-        PieceCount = 0
+        LightestTrayNumber = 0
         For i = 1 To Ile_blach
             ZnalW(i) = 0
             UtilizationW(i) = 0
@@ -384,30 +384,30 @@ Public Class BP_KDane
             If i <= IleKaset AndAlso Wysokosc(i) = H AndAlso StalW(StalBla(i)) = 1 Then
                 ' Deflection [mm] per kN/m2: E = 210000 N/mm2, I in cm4/m is 10^4 mm4 per mm.
                 Ugiecie = k(KodPrzes) * Lc ^ 4 / (210000 * Inercja(i) * 10 ^ 4)
-                UtilizationW(i) = Moment(ContactPressure, Lc / 1000, bc / 1000) / (Mp(i) * Reduk)
-                UtilizationSW(i) = Moment(ContactTension, Lc / 1000, bc / 1000) / (Ms(i) * Beta_b * Reduk)
+                UtilizationW(i) = Moment(DesignPressure, Lc / 1000, bc / 1000) / (Mp(i) * Reduk)
+                UtilizationSW(i) = Moment(DesignSuction, Lc / 1000, bc / 1000) / (Ms(i) * Beta_b * Reduk)
                 UtilizationU(i) = qcharNP * Ugiecie / (Lc / Lim)
                 UtilizationSU(i) = qcharPS * Ugiecie / (Lc / Lim)
                 If UtilizationW(i) <= 1 And UtilizationSW(i) <= 1 And UtilizationU(i) <= 1 And UtilizationSU(i) <= 1 Then
                     ZnalW(i) = 1
-                    If PieceCount = 0 OrElse GridValues(i) < GridValues(PieceCount) Then PieceCount = i
+                    If LightestTrayNumber = 0 OrElse TrayWeights(i) < TrayWeights(LightestTrayNumber) Then LightestTrayNumber = i
                 End If
-                If Nr = 0 AndAlso OkThicknesses(i) = Thicknesses(SelectedToolNumber) Then Nr = i
+                If Nr = 0 AndAlso TrayThicknesses(i) = Thicknesses(SelectedThicknessNumber) Then Nr = i
             End If
         Next
-        Select Case SearchIndex
+        Select Case SearchMode
             Case 1
-                If PieceCount = 0 Then Return False
-                Ident = OkNames(PieceCount)
-                SelectedValue = GridValues(PieceCount)
+                If LightestTrayNumber = 0 Then Return False
+                Ident = TrayNames(LightestTrayNumber)
+                SelectedWeight = TrayWeights(LightestTrayNumber)
             Case 3
                 If Nr = 0 Then Return False
                 UtilizationWW = UtilizationW(Nr)
                 UtilizationUU = UtilizationU(Nr)
                 UtilizationWS = UtilizationSW(Nr)
                 UtilizationUS = UtilizationSU(Nr)
-                Ident = OkNames(Nr)
-                SelectedValue = GridValues(Nr)
+                Ident = TrayNames(Nr)
+                SelectedWeight = TrayWeights(Nr)
         End Select
         Return True
     End Function

@@ -1,9 +1,9 @@
 Module BP_KMod
 
-    Public Bkas, DL14Styl, PieceCount, Language, KodPrzes, KoniecG, StepOne As Integer, SearchIndex As Integer, Ugie As Integer
-    Public BendIndex, LengthIndex, OkNumber, SelectedToolNumber, SelectedHeightNumber As Integer
-    Public SheetWidth, SelectedValue, StartLength As Single
-    Public qcharPS, qcharNP, ContactTension, ContactPressure As Single
+    Public Bkas, DL14Styl, LightestTrayNumber, Language, KodPrzes, KoniecG, ConnectorSpacing As Integer, SearchMode As Integer, Ugie As Integer
+    Public BendIndex, LengthIndex, OkNumber, SelectedThicknessNumber, SelectedHeightNumber As Integer
+    Public SupportWidth, SelectedWeight, SpanLength As Single
+    Public qcharPS, qcharNP, DesignSuction, DesignPressure As Single
     Public UtilizationUU, UtilizationWW, UtilizationWS, UtilizationUS As Single
     Public Nagl4, Nagl6 As String
     Public Ident As Object
@@ -25,11 +25,11 @@ Module BP_KMod
     Public ParseSucceeded As Boolean = True
     Public Kontynuacja As Boolean = True
     Public UtilizationW(Ile_blach), UtilizationU(Ile_blach), UtilizationSW(Ile_blach), UtilizationSU(Ile_blach) As Single
-    Public OkThicknesses(Ile_blach) As Single
+    Public TrayThicknesses(Ile_blach) As Single
     Public Thicknesses(ThicknessCount) As Single
-    Public OkNames(Ile_blach) As String
+    Public TrayNames(Ile_blach) As String
     Public MessageTexts(25) As String
-    Public GridValues5(Ile_blach), GridValues6(Ile_blach), GridValues(Ile_blach) As Single
+    Public GridValues5(Ile_blach), GridValues6(Ile_blach), TrayWeights(Ile_blach) As Single
 
     Function ParseSingle(ByVal Txt As String) As Single
         'przekszacenie napisu na liczbe
@@ -94,8 +94,8 @@ BladL:
         FileOpen(1, Application.StartupPath & "\BPK.cfg", OpenMode.Output)
         Print(1, CStr(Language) & "   Jezyk" & Chr(13) & Chr(10))
         Print(1, CStr(KodPrzes) & "   KodPrzes" & Chr(13) & Chr(10))
-        Print(1, CStr(StartLength) & "   Rozp_L" & Chr(13) & Chr(10))
-        Print(1, CStr(SheetWidth) & "   szer_b" & Chr(13) & Chr(10))
+        Print(1, CStr(SpanLength) & "   Rozp_L" & Chr(13) & Chr(10))
+        Print(1, CStr(SupportWidth) & "   szer_b" & Chr(13) & Chr(10))
         Print(1, CStr(Ugie) & "   Ugiecie" & Chr(13) & Chr(10))
         Print(1, Nagl4 & Chr(13) & Chr(10))
         Print(1, Nagl6 & Chr(13) & Chr(10))
@@ -107,9 +107,9 @@ BladL:
         Print(1, CStr(Bkas) & "   Bkas" & Chr(13) & Chr(10))
         Print(1, CStr(SelectedHeightNumber) & "  Wybr_Hnr" & Chr(13) & Chr(10))
         'zapisuje wartości współczynników
-        Print(1, FormatNumber(qcharPS, "##0.00") & "    " & FormatNumber(ContactTension, "##0.00") & "    ssanie" & Chr(13) & Chr(10))
-        Print(1, FormatNumber(qcharNP, "##0.00") & "    " & FormatNumber(ContactPressure, "##0.00") & "    parcie" & Chr(13) & Chr(10))
-        Print(1, CStr(StepOne) & "   s1" & Chr(13) & Chr(10))
+        Print(1, FormatNumber(qcharPS, "##0.00") & "    " & FormatNumber(DesignSuction, "##0.00") & "    ssanie" & Chr(13) & Chr(10))
+        Print(1, FormatNumber(qcharNP, "##0.00") & "    " & FormatNumber(DesignPressure, "##0.00") & "    parcie" & Chr(13) & Chr(10))
+        Print(1, CStr(ConnectorSpacing) & "   s1" & Chr(13) & Chr(10))
         Print(1, CStr(Reduk0) & "        redukcja" & Chr(13) & Chr(10))
         Print(1, FormatNumber(Redukmm, "##0.0") & "        mm" & Chr(13) & Chr(10))
         FileClose(1)

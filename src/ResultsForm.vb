@@ -101,7 +101,7 @@ Public Class ResultsForm
     End Sub
 
     ''' <summary>
-    ''' Clears Kontynuacja when Przel * StartLength exceeds 14. With StartLength in mm, the limit is
+    ''' Clears Kontynuacja when Przel * SpanLength exceeds 14. With SpanLength in mm, the limit is
     ''' 14000 mm for KodPrzes 0 and about 4667 mm for KodPrzes 2. Any other KodPrzes leaves Przel at
     ''' 0, so the check always passes.
     ''' </summary>
@@ -121,7 +121,7 @@ Public Class ResultsForm
                 Przel = 0.0012
         End Select
 
-        If Przel * (StartLength) > 14 Then
+        If Przel * (SpanLength) > 14 Then
             Kontynuacja = False
         End If
     End Sub
@@ -173,7 +173,7 @@ Public Class ResultsForm
         End Select
 
         ReportWriter.WriteLine("3,5.,41.0,1,3.0,5.5,1.,0.,0,0,0,700,5")
-        ReportWriter.WriteLine("L = " + Format(StartLength / 1000.0!, "##0.000") + " m")
+        ReportWriter.WriteLine("L = " + Format(SpanLength / 1000.0!, "##0.000") + " m")
 
         ReportWriter.WriteLine("3,5.,45.8,1,1.7,3.2,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(MessageTexts(1) + "  " + Format(Bkas, "#000") & UnitMm)
@@ -188,7 +188,7 @@ Public Class ResultsForm
         ReportWriter.WriteLine(at)
 
         ReportWriter.WriteLine("3,5.,50.2,1,1.7,3.5,1.,0.,0,0,0,400,5")
-        ReportWriter.WriteLine(MessageTexts(11) + "  " + Format(StepOne, "") + UnitMm)
+        ReportWriter.WriteLine(MessageTexts(11) + "  " + Format(ConnectorSpacing, "") + UnitMm)
         ReportWriter.WriteLine("8,1")
         ReportWriter.WriteLine("3,107.,50.2,1,2.0,4.5,1.,0.,0,0,0,400,2")
         ReportWriter.WriteLine(" b")
@@ -210,10 +210,10 @@ Public Class ResultsForm
         ReportWriter.WriteLine("3,5.,59.0,1,1.7,3.5,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(MessageTexts(4))
         ReportWriter.WriteLine("3,65.,59.0,1,1.7,3.5,1.,0.,0,0,0,400,5")
-        ReportWriter.WriteLine(MessageTexts(5) + "  " + Format(ContactPressure, "##0.00") + " kN/m")
+        ReportWriter.WriteLine(MessageTexts(5) + "  " + Format(DesignPressure, "##0.00") + " kN/m")
         WriteExponentLabel("2")
         ReportWriter.WriteLine("3,107,59.0,1,1.7,3.5,1.,0.,0,0,0,400,5")
-        ReportWriter.WriteLine(MessageTexts(6) + "  " + Format(ContactTension, "##0.00") + " kN/m")
+        ReportWriter.WriteLine(MessageTexts(6) + "  " + Format(DesignSuction, "##0.00") + " kN/m")
         WriteExponentLabel("2")
 
         Akty = 59.0!
@@ -222,9 +222,9 @@ Public Class ResultsForm
         ' appear.
         If KodPrzes = 1 Or KodPrzes = 2 Then
             Akty = Akty + 4.4
-            at = "Szerokość podparcia pośredniego b = " + Format(SheetWidth, "##00") + UnitMm
+            at = "Szerokość podparcia pośredniego b = " + Format(SupportWidth, "##00") + UnitMm
             ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-            ReportWriter.WriteLine(MessageTexts(7) + " b =" + Format(SheetWidth, "##00") + UnitMm)
+            ReportWriter.WriteLine(MessageTexts(7) + " b =" + Format(SupportWidth, "##00") + UnitMm)
         End If
 
         If Reduk < 0.99 Then
@@ -240,7 +240,7 @@ Public Class ResultsForm
 
         ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,3,5.,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(MessageTexts(13))
-        If StartLength < 3000 Then
+        If SpanLength < 3000 Then
             ' The empty x field with the same Akty keeps this note on the row of MessageTexts(13).
             ReportWriter.WriteLine("3,," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
             ReportWriter.WriteLine("   " + MessageTexts(14) + " L = 3000 mm")
@@ -248,23 +248,23 @@ Public Class ResultsForm
 
         Select Case KodPrzes
             Case 1, 2
-                If SheetWidth > 300 Then
+                If SupportWidth > 300 Then
                     ReportWriter.WriteLine("3,," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                     ReportWriter.WriteLine("   " + MessageTexts(14) + " b = 300 mm")
                 End If
         End Select
 
-        Select Case SearchIndex
+        Select Case SearchMode
             Case 1
                 Akty = Akty + 4.4
                 ' Insert(8, ...) needs Ident to be at least 8 characters long, otherwise it
                 ' throws. For example, "ABCDEFGH12" becomes "ABCDEFGHP12".
                 Tempo = Ident.insert(8, "P")
                 ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(Tempo + "  t = " + BP_KMod.FormatNumber(OkThicknesses(PieceCount), "#0.00") + UnitMm)
+                ReportWriter.WriteLine(Tempo + "  t = " + BP_KMod.FormatNumber(TrayThicknesses(LightestTrayNumber), "#0.00") + UnitMm)
 
                 ReportWriter.WriteLine("3,58.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(MessageTexts(9) + "  " + BP_KMod.FormatNumber(SelectedValue, "#0.000") + " kN/m")
+                ReportWriter.WriteLine(MessageTexts(9) + "  " + BP_KMod.FormatNumber(SelectedWeight, "#0.000") + " kN/m")
                 WriteExponentLabel("2")
 
                 '-----------------------------------------
@@ -277,13 +277,13 @@ Public Class ResultsForm
                 ReportWriter.WriteLine(MessageTexts(15))
                 ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ' Utilisation is stored as a ratio, e.g. 0.873 prints "87.3 %".
-                ReportWriter.WriteLine(Format(100 * UtilizationW(PieceCount), "##0.0") + " %")
+                ReportWriter.WriteLine(Format(100 * UtilizationW(LightestTrayNumber), "##0.0") + " %")
 
                 Akty = Akty + 4.4
                 ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
                 ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(Format(100 * UtilizationU(PieceCount), "##0.0") + " %")
+                ReportWriter.WriteLine(Format(100 * UtilizationU(LightestTrayNumber), "##0.0") + " %")
 
                 Akty = Akty + 4.4
                 ReportWriter.WriteLine("3,65.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
@@ -291,12 +291,12 @@ Public Class ResultsForm
                 ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
                 ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(Format(100 * UtilizationSW(PieceCount), "##0.0") + " %")
+                ReportWriter.WriteLine(Format(100 * UtilizationSW(LightestTrayNumber), "##0.0") + " %")
                 Akty = Akty + 4.4
                 ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
                 ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(Format(100 * UtilizationSU(PieceCount), "##0.0") + " %")
+                ReportWriter.WriteLine(Format(100 * UtilizationSU(LightestTrayNumber), "##0.0") + " %")
 
             Case 2
                 Akty = Akty + 4.4
@@ -324,18 +324,18 @@ Public Class ResultsForm
                 ReportWriter.WriteLine(MessageTexts(16))
 
                 ' Only sheets with ZnalW(i) > 0 get a row, so the page height grows with the
-                ' number of matches. Each OkNames(i) must be at least 8 characters long for the
+                ' number of matches. Each TrayNames(i) must be at least 8 characters long for the
                 ' Insert.
                 For i = 1 To Ile_blach
                     If ZnalW(i) > 0 Then
                         Akty = Akty + 4.4
 
-                        Tempo = OkNames(i).Insert(8, "P")
+                        Tempo = TrayNames(i).Insert(8, "P")
 
                         ReportWriter.WriteLine("3,2.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                        ReportWriter.WriteLine(Tempo + "  t = " + Format(OkThicknesses(i), "#0.00") + UnitMm)
+                        ReportWriter.WriteLine(Tempo + "  t = " + Format(TrayThicknesses(i), "#0.00") + UnitMm)
                         ReportWriter.WriteLine("3,55.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                        ReportWriter.WriteLine(Format(GridValues(i), "#0.000"))
+                        ReportWriter.WriteLine(Format(TrayWeights(i), "#0.000"))
                         ReportWriter.WriteLine("3,75.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(100 * UtilizationW(i), "##0.0") + " %")
                         ' ---------------------------------------------
@@ -355,12 +355,12 @@ Public Class ResultsForm
                 Akty = Akty + 4.4
                 Tempo = Ident.insert(8, "P")
                 ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ' This case takes the thickness from Thicknesses(SelectedToolNumber), not
-                ' OkThicknesses.
-                ReportWriter.WriteLine(Tempo + "  t = " + Format(Thicknesses(SelectedToolNumber), "#0.00") + UnitMm)
+                ' This case takes the thickness from Thicknesses(SelectedThicknessNumber), not
+                ' TrayThicknesses.
+                ReportWriter.WriteLine(Tempo + "  t = " + Format(Thicknesses(SelectedThicknessNumber), "#0.00") + UnitMm)
 
                 ReportWriter.WriteLine("3,58.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(MessageTexts(9) + "  " + Format(SelectedValue, "#0.000") + " kN/m")
+                ReportWriter.WriteLine(MessageTexts(9) + "  " + Format(SelectedWeight, "#0.000") + " kN/m")
                 WriteExponentLabel("2")
 
                 '-----------------------------------------
@@ -393,7 +393,7 @@ Public Class ResultsForm
                 ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationUS, "##0.0") + " %")
         End Select
-        Select Case SearchIndex
+        Select Case SearchMode
             Case 1
             Case 2
             Case 3
@@ -404,7 +404,7 @@ Public Class ResultsForm
         Akty = Akty + 2.0!
 
         Akty = Akty + 4.5
-        Select Case SearchIndex
+        Select Case SearchMode
             Case 3
 
             Case Else

@@ -2,18 +2,18 @@
 Public Class DataFormTests
     <Fact>
     Sub StartReadsTheSavedDataInItsLanguage()
-        Language = 1 : KodPrzes = 1 : StartLength = 7250 : SheetWidth = 160 : Ugie = 1
+        Language = 1 : KodPrzes = 1 : SpanLength = 7250 : SupportWidth = 160 : Ugie = 1
         Nagl4 = "Hall A" : Nagl6 = "Wall 2" : Bkas = 500 : SelectedHeightNumber = 0
         StalW(1) = 1 : StalW(2) = 0 : StalW(3) = 0 : StalW(4) = 1
-        qcharPS = 0.5 : ContactTension = 0.8 : qcharNP = 0.65 : ContactPressure = 1
-        StepOne = 500 : Reduk0 = 1 : Redukmm = 12.5
+        qcharPS = 0.5 : DesignSuction = 0.8 : qcharNP = 0.65 : DesignPressure = 1
+        ConnectorSpacing = 500 : Reduk0 = 1 : Redukmm = 12.5
         SaveConfig()
-        Language = 0 : StartLength = 0 : Nagl4 = ""
+        Language = 0 : SpanLength = 0 : Nagl4 = ""
         Using f = ProgramFolder.Started()
             Assert.Equal("Span L [mm]", f.lblL.Text)
             Assert.Equal({1, 1, 1, 0}, {f.cboLanguage.SelectedIndex, f.cboScheme.SelectedIndex, f.cboUgie.SelectedIndex, f.cboHeight.SelectedIndex})
             Assert.Equal({"7250", "160", "500", "0.50", "0.80", "0.65", "1.00", "500", "12.5"},
-                         {f.txtL.Text, f.txtB.Text, f.txtBkas.Text, f.txtQcharPS.Text, f.txtTension.Text, f.txtQcharNP.Text, f.txtPressure.Text, f.txtS1.Text, f.txtRedukmm.Text})
+                         {f.txtL.Text, f.txtB.Text, f.txtBkas.Text, f.txtQcharPS.Text, f.txtDesignSuction.Text, f.txtQcharNP.Text, f.txtDesignPressure.Text, f.txtS1.Text, f.txtRedukmm.Text})
             Assert.Equal({True, False, False, True, True}, {f.chkS250.Checked, f.chkS280.Checked, f.chkS320.Checked, f.chkS350.Checked, f.chkReduk.Checked})
             Assert.Equal("Hall A", Nagl4)
         End Using
@@ -89,10 +89,10 @@ Public Class DataFormTests
                          f.txtB.Text = ""
                      End Sub)
             Check(5, Sub() f.txtQcharPS.Text = "")
-            Check(5, Sub() f.txtTension.Text = "-1")
+            Check(5, Sub() f.txtDesignSuction.Text = "-1")
             Check(6, Sub() f.txtQcharNP.Text = "x")
-            Check(7, Sub() f.txtPressure.Text = "0,5")
-            Check(7, Sub() f.txtTension.Text = "0.5")
+            Check(7, Sub() f.txtDesignPressure.Text = "0,5")
+            Check(7, Sub() f.txtDesignSuction.Text = "0.5")
             Check(9, Sub() f.txtS1.Text = "1200")
             Check(10, Sub() f.chkS320.Checked = False)
             Check(2, Sub() f.txtL.Text = "2500")
