@@ -21,7 +21,7 @@ Public Class BP_KDane
             cboHeight.Items.Add(Format(H, "0"))
         Next
         For k = 0 To IleGrubosci - 1
-            cboThickness.Items.Add(BP_KMod.FormatNumber(Thicknesses(k), "0.00"))
+            cboThickness.Items.Add(BP_KMod.FormatWithPoint(Thicknesses(k), "0.00"))
         Next
         ' Fills MessageTexts and the captions through cboLanguage_SelectedIndexChanged.
         cboLanguage.SelectedIndex = Language
@@ -141,13 +141,13 @@ Public Class BP_KDane
         For k = 1 To 4
             Stale(k).Checked = StalW(k) = 1
         Next
-        txtQcharNP.Text = BP_KMod.FormatNumber(qcharNP, "##0.00")
-        txtQcharPS.Text = BP_KMod.FormatNumber(qcharPS, "##0.00")
-        txtDesignPressure.Text = BP_KMod.FormatNumber(DesignPressure, "##0.00")
-        txtDesignSuction.Text = BP_KMod.FormatNumber(DesignSuction, "##0.00")
+        txtQcharNP.Text = BP_KMod.FormatWithPoint(qcharNP, "##0.00")
+        txtQcharPS.Text = BP_KMod.FormatWithPoint(qcharPS, "##0.00")
+        txtDesignPressure.Text = BP_KMod.FormatWithPoint(DesignPressure, "##0.00")
+        txtDesignSuction.Text = BP_KMod.FormatWithPoint(DesignSuction, "##0.00")
         txtS1.Text = CStr(ConnectorSpacing)
         chkReduk.Checked = Reduk0 = 1
-        txtRedukmm.Text = BP_KMod.FormatNumber(Redukmm, "##0.0")
+        txtRedukmm.Text = BP_KMod.FormatWithPoint(Redukmm, "##0.0")
         cboMode.SelectedIndex = SearchMode - 1
         cboThickness.SelectedIndex = SelectedThicknessNumber
     End Sub

@@ -80,12 +80,12 @@ BladL:
         ParseSucceeded = False
     End Function
 
-    Function FormatNumber(ByVal liczba As Single, ByVal a As String) As String
+    Function FormatWithPoint(ByVal liczba As Single, ByVal a As String) As String
         'Format dziesietny
         Dim napis As String
         napis = Format(liczba, a)
         ' Under a comma culture Format(2.5, "##0.00") gives "2,50", which becomes "2.50".
-        FormatNumber = Replace(napis, ",", ".")
+        FormatWithPoint = Replace(napis, ",", ".")
     End Function
 
 
@@ -107,11 +107,11 @@ BladL:
         Print(1, CStr(Bkas) & "   Bkas" & Chr(13) & Chr(10))
         Print(1, CStr(SelectedHeightNumber) & "  Wybr_Hnr" & Chr(13) & Chr(10))
         'zapisuje wartości współczynników
-        Print(1, FormatNumber(qcharPS, "##0.00") & "    " & FormatNumber(DesignSuction, "##0.00") & "    ssanie" & Chr(13) & Chr(10))
-        Print(1, FormatNumber(qcharNP, "##0.00") & "    " & FormatNumber(DesignPressure, "##0.00") & "    parcie" & Chr(13) & Chr(10))
+        Print(1, FormatWithPoint(qcharPS, "##0.00") & "    " & FormatWithPoint(DesignSuction, "##0.00") & "    ssanie" & Chr(13) & Chr(10))
+        Print(1, FormatWithPoint(qcharNP, "##0.00") & "    " & FormatWithPoint(DesignPressure, "##0.00") & "    parcie" & Chr(13) & Chr(10))
         Print(1, CStr(ConnectorSpacing) & "   s1" & Chr(13) & Chr(10))
         Print(1, CStr(Reduk0) & "        redukcja" & Chr(13) & Chr(10))
-        Print(1, FormatNumber(Redukmm, "##0.0") & "        mm" & Chr(13) & Chr(10))
+        Print(1, FormatWithPoint(Redukmm, "##0.0") & "        mm" & Chr(13) & Chr(10))
         FileClose(1)
     End Sub
 End Module

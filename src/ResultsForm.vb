@@ -76,16 +76,16 @@ Public Class ResultsForm
     Sub WriteFooterLines()
         Akty = Akty + 8.0!
         If Language = 2 Then ReportWriter.WriteLine("8,1")
-        ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
+        ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(MessageTexts(10))
         ' The five points (2, Akty-4), (171, Akty-4), (171, Akty+2), (2, Akty+2), back to (2,
         ' Akty-4) close an outline 169 wide and 6 high around the text row.
-        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatNumber(Akty - 4.0, "###0.0") + ",0,1")
-        ReportWriter.WriteLine("1,171.," + BP_KMod.FormatNumber(Akty - 4.0, "###0.0") + ",1,1")
-        ReportWriter.WriteLine("1,171.," + BP_KMod.FormatNumber(Akty + 2.0, "###0.0") + ",1,1")
-        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatNumber(Akty + 2.0, "###0.0") + ",1,1")
-        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatNumber(Akty - 4.0, "###0.0") + ",1,1")
-        ReportWriter.WriteLine("3,10.," + BP_KMod.FormatNumber(Akty + 12.0, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
+        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatWithPoint(Akty - 4.0, "###0.0") + ",0,1")
+        ReportWriter.WriteLine("1,171.," + BP_KMod.FormatWithPoint(Akty - 4.0, "###0.0") + ",1,1")
+        ReportWriter.WriteLine("1,171.," + BP_KMod.FormatWithPoint(Akty + 2.0, "###0.0") + ",1,1")
+        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatWithPoint(Akty + 2.0, "###0.0") + ",1,1")
+        ReportWriter.WriteLine("1,2.," + BP_KMod.FormatWithPoint(Akty - 4.0, "###0.0") + ",1,1")
+        ReportWriter.WriteLine("3,10.," + BP_KMod.FormatWithPoint(Akty + 12.0, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(" ")
     End Sub
 
@@ -223,33 +223,33 @@ Public Class ResultsForm
         If KodPrzes = 1 Or KodPrzes = 2 Then
             Akty = Akty + 4.4
             at = "Szerokość podparcia pośredniego b = " + Format(SupportWidth, "##00") + UnitMm
-            ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+            ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
             ReportWriter.WriteLine(MessageTexts(7) + " b =" + Format(SupportWidth, "##00") + UnitMm)
         End If
 
         If Reduk < 0.99 Then
             Akty = Akty + 4.4
-            ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
+            ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
             ReportWriter.WriteLine(MessageTexts(12) + " (" + Format(Redukmm, "#00.0") + " mm)")
-            ReportWriter.WriteLine("3,," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
+            ReportWriter.WriteLine("3,," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.5,3.5,1.,0.,0,0,0,400,5")
             ' The percentage is 100 * (1 - Reduk), e.g. Reduk 0.85 prints " 15%".
             ReportWriter.WriteLine(" " + MessageTexts(17) + Format(100 * (1.0! - Reduk), " 00") + "%")
         End If
 
         Akty = Akty + 8.0!
 
-        ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,3,5.,1.,0.,0,0,0,400,5")
+        ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,3,5.,1.,0.,0,0,0,400,5")
         ReportWriter.WriteLine(MessageTexts(13))
         If SpanLength < 3000 Then
             ' The empty x field with the same Akty keeps this note on the row of MessageTexts(13).
-            ReportWriter.WriteLine("3,," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+            ReportWriter.WriteLine("3,," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
             ReportWriter.WriteLine("   " + MessageTexts(14) + " L = 3000 mm")
         End If
 
         Select Case KodPrzes
             Case 1, 2
                 If SupportWidth > 300 Then
-                    ReportWriter.WriteLine("3,," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                    ReportWriter.WriteLine("3,," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                     ReportWriter.WriteLine("   " + MessageTexts(14) + " b = 300 mm")
                 End If
         End Select
@@ -260,67 +260,67 @@ Public Class ResultsForm
                 ' Insert(8, ...) needs Ident to be at least 8 characters long, otherwise it
                 ' throws. For example, "ABCDEFGH12" becomes "ABCDEFGHP12".
                 Tempo = Ident.insert(8, "P")
-                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(Tempo + "  t = " + BP_KMod.FormatNumber(TrayThicknesses(LightestTrayNumber), "#0.00") + UnitMm)
+                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine(Tempo + "  t = " + BP_KMod.FormatWithPoint(TrayThicknesses(LightestTrayNumber), "#0.00") + UnitMm)
 
-                ReportWriter.WriteLine("3,58.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
-                ReportWriter.WriteLine(MessageTexts(9) + "  " + BP_KMod.FormatNumber(SelectedWeight, "#0.000") + " kN/m")
+                ReportWriter.WriteLine("3,58.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine(MessageTexts(9) + "  " + BP_KMod.FormatWithPoint(SelectedWeight, "#0.000") + " kN/m")
                 WriteExponentLabel("2")
 
                 '-----------------------------------------
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(8))
-                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(5))
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ' Utilisation is stored as a ratio, e.g. 0.873 prints "87.3 %".
                 ReportWriter.WriteLine(Format(100 * UtilizationW(LightestTrayNumber), "##0.0") + " %")
 
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationU(LightestTrayNumber), "##0.0") + " %")
 
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(6))
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationSW(LightestTrayNumber), "##0.0") + " %")
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationSU(LightestTrayNumber), "##0.0") + " %")
 
             Case 2
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,78.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,78.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(8))
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,55.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,55.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(9))
-                ReportWriter.WriteLine("3,78.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,78.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(5))
-                ReportWriter.WriteLine("3,102.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,102.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(6))
 
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,55.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,55.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine("kN/m")
                 WriteExponentLabel("2")
-                ReportWriter.WriteLine("3,75.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,75.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,92.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,92.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
-                ReportWriter.WriteLine("3,109.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,109.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,126.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,126.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
 
                 ' Only sheets with ZnalW(i) > 0 get a row, so the page height grows with the
@@ -332,20 +332,20 @@ Public Class ResultsForm
 
                         Tempo = TrayNames(i).Insert(8, "P")
 
-                        ReportWriter.WriteLine("3,2.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,2.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Tempo + "  t = " + Format(TrayThicknesses(i), "#0.00") + UnitMm)
-                        ReportWriter.WriteLine("3,55.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,55.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(TrayWeights(i), "#0.000"))
-                        ReportWriter.WriteLine("3,75.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,75.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(100 * UtilizationW(i), "##0.0") + " %")
                         ' ---------------------------------------------
-                        ReportWriter.WriteLine("3,92.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,92.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(100 * UtilizationU(i), "##0.0") + " %")
                         ' ---------------------------------------------
-                        ReportWriter.WriteLine("3,109.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,109.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(100 * UtilizationSW(i), "##0.0") + " %")
                         ' ---------------------------------------------
-                        ReportWriter.WriteLine("3,126.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                        ReportWriter.WriteLine("3,126.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                         ReportWriter.WriteLine(Format(100 * UtilizationSU(i), "#0.0") + " %")
                     End If
                 Next i
@@ -354,43 +354,43 @@ Public Class ResultsForm
 
                 Akty = Akty + 4.4
                 Tempo = Ident.insert(8, "P")
-                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ' This case takes the thickness from Thicknesses(SelectedThicknessNumber), not
                 ' TrayThicknesses.
                 ReportWriter.WriteLine(Tempo + "  t = " + Format(Thicknesses(SelectedThicknessNumber), "#0.00") + UnitMm)
 
-                ReportWriter.WriteLine("3,58.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,58.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(9) + "  " + Format(SelectedWeight, "#0.000") + " kN/m")
                 WriteExponentLabel("2")
 
                 '-----------------------------------------
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,5.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(8))
-                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(5))
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationWW, "##0.0") + " %")
 
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationUU, "##0.0") + " %")
 
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,65.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(6))
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(15))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationWS, "##0.0") + " %")
                 Akty = Akty + 4.4
-                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,85.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(MessageTexts(16))
-                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatNumber(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
+                ReportWriter.WriteLine("3,100.," + BP_KMod.FormatWithPoint(Akty, "##0.0") + ",1,1.7,3.5,1.,0.,0,0,0,400,5")
                 ReportWriter.WriteLine(Format(100 * UtilizationUS, "##0.0") + " %")
         End Select
         Select Case SearchMode
