@@ -147,7 +147,6 @@ Public Class ResultsForm
     Private Sub Zapis_dla_98BBX()
         Dim at As String
         Dim Tempo As String
-        Dim Tsx(8) As Single
 
         at = ""
         Tempo = ""
